@@ -44,7 +44,6 @@ Partial Public Class Form1
         comPort.PortName = strComPort_com
         comPort.ReadBufferSize = 4096
         comPort.ReadTimeout = 100
-        comPort.ReceivedBytesThreshold = 1
         comPort.WriteBufferSize = 2048
 
         usbPort.DtrEnable = False
@@ -57,7 +56,6 @@ Partial Public Class Form1
         usbPort.PortName = strComPort_usb
         usbPort.ReadBufferSize = 4096
         usbPort.ReadTimeout = 100
-        usbPort.ReceivedBytesThreshold = 1
         usbPort.WriteBufferSize = 2048
 
         ' An open failure is ignored here. The usb port is not opened if the com port fails, and

@@ -1,0 +1,54 @@
+' The frame rules that every board job rests on, through Form1's own Shared members.
+Public Class FrameTests
+
+    Private Shared Function CallForm(name As String, ParamArray args() As Object) As Object
+        Return GetType(WindowsApplication1.Form1).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, args)
+    End Function
+
+    Private Shared Function RcvData() As Byte()
+        Return GetType(WindowsApplication1.Form1).GetField("rcvData", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
+    End Function
+
+    <Fact>
+    Public Sub SumIsTheByteSumFromStartToEndModulo256()
+        Dim frame() As Byte = {&H2, &H33, &H3, 0}
+        Assert.Equal(CByte(&H36), CallForm("sum_Make", frame, 1, 2))
+        Dim data(300) As Byte
+        For i = 0 To 300 : data(i) = 200 : Next
+        Assert.Equal(CByte((200 * 4) Mod 256), CallForm("sum_Make", data, 2, 5))
+    End Sub
+
+    <Fact>
+    Public Sub StatusReplyPassesOnlyWithAckStxEtxAndSum()
+        Dim r = RcvData()
+        Array.Clear(r, 0, r.Length)
+        r(0) = &H6 : r(1) = &H2 : r(2) = &H33 : r(50) = 77 : r(207) = &H3
+        r(208) = CallForm("sum_Make", r, 2, 207)
+        Assert.True(CallForm("rcvRsp_Chk", "3"))
+        r(208) += 1
+        Assert.False(CallForm("rcvRsp_Chk", "3"))
+        r(208) -= 1 : r(207) = &H4
+        Assert.False(CallForm("rcvRsp_Chk", "3"))
+        r(207) = &H3 : r(0) = &H15
+        Assert.False(CallForm("rcvRsp_Chk", "3"))
+        Assert.False(CallForm("rcvRsp_Chk", "1"))
+        r(0) = &H6
+        Assert.True(CallForm("rcvRsp_Chk", "1"))
+        Assert.False(CallForm("rcvRsp_Chk", "9"))
+    End Sub
+
+    <Fact>
+    Public Sub FourBytesAreReadLowestFirst()
+        Assert.Equal(&H12345678UI, CallForm("Byte4_to_Int", CByte(&H78), CByte(&H56), CByte(&H34), CByte(&H12)))
+        Assert.Equal(&HFF000001UI, CallForm("Byte4_to_Int", CByte(1), CByte(0), CByte(0), CByte(&HFF)))
+    End Sub
+
+    <Fact>
+    Public Sub CountersStopAt999999999()
+        Assert.Equal(6, CallForm("IncrementCounter", 5))
+        Assert.Equal(999999999, CallForm("IncrementCounter", 999999999))
+        Assert.Equal(30, CallForm("AddCounter", 10, 20))
+        Assert.Equal(999999999, CallForm("AddCounter", 999999999, 999999999))
+    End Sub
+
+End Class

@@ -461,7 +461,7 @@ Partial Public Class Form1
                     intTest0F_retry = 0
                     intTest0F_snd_retry = 0
 
-                    udp_State.u.Send(sndUdpData, sndUdpDataLen, "192.168.254.242", 50001)
+                    udp_State.u.Send(sndUdpData, sndUdpDataLen, My.Settings.BoardAddress, 50001)
                     udp_State.u.BeginReceive(New AsyncCallback(AddressOf udp_rcv_callback), udp_State)
                     intTest0F_step = 3
 
@@ -499,7 +499,7 @@ Partial Public Class Form1
                                 intUdpTimeCount = 0
                                 intTest0F_retry = 0
 
-                                udp_State.u.Send(sndUdpData, sndUdpDataLen, "192.168.254.242", 50001)
+                                udp_State.u.Send(sndUdpData, sndUdpDataLen, My.Settings.BoardAddress, 50001)
                                 udp_State.u.BeginReceive(New AsyncCallback(AddressOf udp_rcv_callback), udp_State)
                                 intTest0F_step = 3
 
@@ -526,7 +526,7 @@ Partial Public Class Form1
                                 intUdpTimeCount = 0
                                 intTest0F_retry = 0
 
-                                udp_State.u.Send(sndUdpData, sndUdpDataLen, "192.168.254.242", 50001)
+                                udp_State.u.Send(sndUdpData, sndUdpDataLen, My.Settings.BoardAddress, 50001)
                                 udp_State.u.BeginReceive(New AsyncCallback(AddressOf udp_rcv_callback), udp_State)
                                 intTest0F_step = 3
 

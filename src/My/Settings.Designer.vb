@@ -38,6 +38,14 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("192.168.254.242")>  _
+        Public ReadOnly Property BoardAddress() As String
+            Get
+                Return CType(Me("BoardAddress"), String)
+            End Get
+        End Property
     End Class
 End Namespace
 

@@ -36,8 +36,8 @@ Partial Public Class Form1
         ' command. The result is stored as Integer, and the bytes below come from it.
         Dim temp As Integer = Val(TextBox_SDC_Num.Text)
         binPrm(1) = Int(temp Mod 16777216 Mod 65536 Mod 256)
-        binPrm(2) = Int(temp Mod 16777216 Mod 65536 / 256)
-        binPrm(3) = Int(temp Mod 16777216 / 65536)
+        binPrm(2) = Int((temp Mod 16777216 Mod 65536) / 256)
+        binPrm(3) = Int((temp Mod 16777216) / 65536)
         binPrm(4) = Int(temp / 16777216)
         binPrm(5) = 0
         binPrm(6) = 0

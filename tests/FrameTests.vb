@@ -1,12 +1,15 @@
 ' The frame rules that every board job rests on, through Form1's own Shared members.
+<Collection("Tester")>
 Public Class FrameTests
 
-    Private Shared Function CallForm(name As String, ParamArray args() As Object) As Object
-        Return GetType(WindowsApplication1.Form1).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, args)
-    End Function
+    Private ReadOnly T As Tester
 
-    Private Shared Function RcvData() As Byte()
-        Return GetType(WindowsApplication1.Form1).GetField("rcvData", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
+    Public Sub New(tester As Tester)
+        T = tester
+    End Sub
+
+    Private Function CallForm(name As String, ParamArray args() As Object) As Object
+        Return T.CallForm(name, args)
     End Function
 
     <Fact>
@@ -20,21 +23,25 @@ Public Class FrameTests
 
     <Fact>
     Public Sub StatusReplyPassesOnlyWithAckStxEtxAndSum()
-        Dim r = RcvData()
-        Array.Clear(r, 0, r.Length)
-        r(0) = &H6 : r(1) = &H2 : r(2) = &H33 : r(50) = 77 : r(207) = &H3
-        r(208) = CallForm("sum_Make", r, 2, 207)
-        Assert.True(CallForm("rcvRsp_Chk", "3"))
-        r(208) += 1
-        Assert.False(CallForm("rcvRsp_Chk", "3"))
-        r(208) -= 1 : r(207) = &H4
-        Assert.False(CallForm("rcvRsp_Chk", "3"))
-        r(207) = &H3 : r(0) = &H15
-        Assert.False(CallForm("rcvRsp_Chk", "3"))
-        Assert.False(CallForm("rcvRsp_Chk", "1"))
-        r(0) = &H6
-        Assert.True(CallForm("rcvRsp_Chk", "1"))
-        Assert.False(CallForm("rcvRsp_Chk", "9"))
+        ' rcvData is the command link's buffer: the slot is held so that no poll writes it meanwhile.
+        T.Holding(Function()
+                      Dim r As Byte() = Tester.Field("rcvData")
+                      Array.Clear(r, 0, r.Length)
+                      r(0) = &H6 : r(1) = &H2 : r(2) = &H33 : r(50) = 77 : r(207) = &H3
+                      r(208) = CallForm("sum_Make", r, 2, 207)
+                      Assert.True(CallForm("rcvRsp_Chk", "3"))
+                      r(208) += 1
+                      Assert.False(CallForm("rcvRsp_Chk", "3"))
+                      r(208) -= 1 : r(207) = &H4
+                      Assert.False(CallForm("rcvRsp_Chk", "3"))
+                      r(207) = &H3 : r(0) = &H15
+                      Assert.False(CallForm("rcvRsp_Chk", "3"))
+                      Assert.False(CallForm("rcvRsp_Chk", "1"))
+                      r(0) = &H6
+                      Assert.True(CallForm("rcvRsp_Chk", "1"))
+                      Assert.False(CallForm("rcvRsp_Chk", "9"))
+                      Return True
+                  End Function)
     End Sub
 
     <Fact>

@@ -224,7 +224,7 @@ Public Class JobTests
         Using com1 As New FarEnd("quit/COM1"), com2 As New FarEnd("quit/COM2")
             Dim before = Windows()
             Dim app = Process.Start(New ProcessStartInfo("mono", Path.GetFullPath("WindowsApplication1.exe")) With {.WorkingDirectory = "quit", .UseShellExecute = False})
-            Assert.True(Tester.WaitFor(Function() com1.Received >= 4 AndAlso Windows().Except(before).Any()))
+            Assert.True(Tester.WaitFor(Function() com1.Log.Length >= 4 AndAlso Windows().Except(before).Any()))
             Dim quit = T.OnUi(Function() T.Form.PointToClient(T.Ctl("Button_Quit").PointToScreen(New Point(T.Ctl("Button_Quit").Width \ 2, T.Ctl("Button_Quit").Height \ 2))))
             Process.Start("xdotool", $"mousemove --window {Windows().Except(before).First()} {quit.X} {quit.Y} click 1").WaitForExit()
             Assert.True(app.WaitForExit(15000))

@@ -130,7 +130,7 @@ Public Class FarEnd
     Private ReadOnly Port As FileStream
     Private ReadOnly Links() As String
     Public Reply As Func(Of Byte(), Byte()) = Function(data) Nothing
-    Public Received As Integer
+    Public Log As Byte() = {}
 
     Public Sub New(link As String)
         Dim far = Path.Combine(Path.GetTempPath(), "far" & link.Replace("/", "_"))
@@ -148,8 +148,9 @@ Public Class FarEnd
         Try
             Do
                 Dim n = Port.Read(chunk, 0, chunk.Length)
-                Received += n
-                Dim data = Reply(chunk.Take(n).ToArray())
+                Dim data = chunk.Take(n).ToArray()
+                Log = Log.Concat(data).ToArray()
+                data = Reply(data)
                 If data IsNot Nothing Then
                     Port.Write(data, 0, data.Length)
                     Port.Flush()

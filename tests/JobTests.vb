@@ -166,7 +166,7 @@ Public Class JobTests
                                  Next
                                  Dim seen As New List(Of Boolean)
                                  For i = 1 To 7
-                                     T.ClickForm(820, 10)
+                                     T.ClickForm(820, 1)
                                      seen.Add(extra.All(Function(b) T.Ctl(b).Visible))
                                  Next
                                  Return seen

@@ -142,7 +142,7 @@ Public Class JobTests
                                    For Each c In counters
                                        Tester.SetField(c, 7)
                                    Next
-                                   GetType(Button).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(T.Ctl(clear), {EventArgs.Empty})
+                                   T.Press(clear)
                                    Return all.Where(Function(b) b.Text = "0").Select(Function(b) b.Name).ToList()
                                End Function)
             Dim group = clear.Split("_"c)(1)
@@ -225,7 +225,8 @@ Public Class JobTests
             Dim before = Windows()
             Dim app = Process.Start(New ProcessStartInfo("mono", Path.GetFullPath("WindowsApplication1.exe")) With {.WorkingDirectory = "quit", .UseShellExecute = False})
             Assert.True(Tester.WaitFor(Function() com1.Log.Length >= 4 AndAlso Windows().Except(before).Any()))
-            Dim quit = T.OnUi(Function() T.Form.PointToClient(T.Ctl("Button_Quit").PointToScreen(New Point(T.Ctl("Button_Quit").Width \ 2, T.Ctl("Button_Quit").Height \ 2))))
+            Dim button = T.OnUi(Function() T.Ctl("Button_Quit"))
+            Dim quit = T.OnUi(Function() T.Form.PointToClient(button.PointToScreen(New Point(button.Width \ 2, button.Height \ 2))))
             Process.Start("xdotool", $"mousemove --window {Windows().Except(before).First()} {quit.X} {quit.Y} click 1").WaitForExit()
             Assert.True(app.WaitForExit(15000))
             Assert.Equal(0, app.ExitCode)

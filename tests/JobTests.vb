@@ -54,12 +54,16 @@ Public Class JobTests
     Public Sub WrittenCalendarComesBackInTheReadBoxes()
         T.OnUi(Sub()
                    T.Ctl("TextBox_RTC_Write_Year").Text = "30"
-                   T.Ctl("TextBox_RTC_Write_Month").Text = "01"
+                   T.Ctl("TextBox_RTC_Write_Month").Text = ""
                    T.Ctl("TextBox_RTC_Write_Day").Text = "02"
                    T.Ctl("TextBox_RTC_Write_Hour").Text = "03"
                    T.Ctl("TextBox_RTC_Write_Min").Text = "04"
                    T.Ctl("TextBox_RTC_Write_Sec").Text = "05"
                End Sub)
+        ' An empty box sends 0, and month 0 makes no date: the board refuses it and goes on answering.
+        Assert.Equal("RTC Write Calendar NG", T.Click("Button_Write_Calendar"))
+        Assert.True(Tester.WaitFor(Function() T.Text("TextBox_MsgLine") = "Polling OK" AndAlso Not T.Green("Button_Write_Calendar")))
+        T.SetText("TextBox_RTC_Write_Month", "01")
         Assert.Equal("RTC Write Calendar OK", T.Click("Button_Write_Calendar"))
         Assert.True(Tester.WaitFor(Function() T.Text("TextBox_RTC_Read_Year") & T.Text("TextBox_RTC_Read_Month") & T.Text("TextBox_RTC_Read_Day") & T.Text("TextBox_RTC_Read_Hour") & T.Text("TextBox_RTC_Read_Min") = "3001020304"))
         ' Back to the machine's time for the other tests.

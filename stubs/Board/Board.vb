@@ -95,6 +95,8 @@ Module Board
         Dim id = frame(2)
         Select Case frame(1)
             Case &H31
+                Dim clock As DateTime ' a calendar write whose fields make no date and time is refused
+                If id = &H9 AndAlso Not DateTime.TryParseExact(String.Join(" ", 2000 + frame(3), frame(4), frame(5), frame(6), frame(7), frame(8)), "yyyy M d H m s", Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, clock) Then Return {NAK}
                 Running(id) = True
                 Remaining(id) = 0
                 PassAt(id) = 0
@@ -109,7 +111,7 @@ Module Board
                         Remaining(id) = 1
                         PassAt(id) = If(TestDataWritten, 127, 131)
                     Case &H9 ' write calendar: yy mm dd hh mm ss
-                        ClockOffset = New DateTime(2000 + frame(3), frame(4), frame(5), frame(6), frame(7), frame(8)) - DateTime.Now
+                        ClockOffset = clock - DateTime.Now
                         Remaining(id) = 1
                     Case &HB ' WDT
                         Remaining(id) = 1

@@ -143,20 +143,22 @@ Partial Public Class Form1
         Do
 
             ' While blnTest13 is set, queued commands in strCmd are not served. Otherwise a caller
-            ' fills binPrm, sets strCmd and clears strRsp. This thread answers "OK" or "NG" within
-            ' about 100 ms plus the command time.
+            ' fills binPrm, clears strRsp and then sets strCmd. This thread answers "OK" or "NG"
+            ' within about 100 ms plus the command time.
             If blnTest13 = False Then
                 Thread.Sleep(100)
 
                 If strCmd <> "" Then
 
+                    ' Clearing strCmd marks the request as done, so it is sent only once. It is
+                    ' cleared before the answer, which lets the caller queue its next command.
                     If comCmd_Send(strCmd) = True Then
+                        strCmd = ""
                         strRsp = "OK"
                     Else
+                        strCmd = ""
                         strRsp = "NG"
                     End If
-                    ' Clearing strCmd marks the request as done, so it is sent only once.
-                    strCmd = ""
                 End If
             Else
                 Test_13()
@@ -557,9 +559,9 @@ Partial Public Class Form1
                             Thread.Sleep(100)
                         Loop
                         intCmdSt = 4
-                        strCmd = "2"
                         binPrm(0) = &HF
                         strRsp = ""
+                        strCmd = "2"
                         Do While strRsp = ""
                             Thread.Sleep(100)
                         Loop

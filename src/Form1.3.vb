@@ -95,9 +95,9 @@ Partial Public Class Form1
                             System.Threading.Thread.Sleep(100)
                         Loop
                         intCmdSt = 4 '中断コマンド発行
-                        strCmd = "2"
                         binPrm(0) = 17
                         strRsp = ""
+                        strCmd = "2"
                         ' Blocks with no time limit until any reply arrives; resetting intCmdSt to
                         ' 0 lets polling resume.
                         Do While strRsp = ""
@@ -329,8 +329,8 @@ Partial Public Class Form1
             Case 1
                 'Polling Command Send
                 Form1.TextBox_MsgLine.Text = "Polling..."
-                strCmd = "3"
                 strRsp = ""
+                strCmd = "3"
                 intCmdSt = 2
 
             ' Stays in this state until strRsp is exactly "OK" or "NG"; there is no tick limit.

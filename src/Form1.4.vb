@@ -339,7 +339,6 @@ Partial Public Class Form1
         intCmdSt = 4
         TextBox_MsgLine.Text = "RTC Test Data Write..."
         Button_RTC_Test_Data_Write.BackColor = Color.LightGreen
-        strCmd = "1"
         binPrm(0) = &H2
         binPrm(1) = 0
         binPrm(2) = 0
@@ -352,6 +351,7 @@ Partial Public Class Form1
 
         ' Cleared right before the wait, so only a reply that arrives after this point counts.
         strRsp = ""
+        strCmd = "1"
         Wait_Com_Rsp()
         If strRsp = "OK" Then
             TextBox_MsgLine.Text = "RTC Test Data Write OK"
@@ -368,7 +368,6 @@ Partial Public Class Form1
         intCmdSt = 4
         TextBox_MsgLine.Text = "RTC Test Data Verify..."
         Button_RTC_Test_Data_Verify.BackColor = Color.LightGreen
-        strCmd = "1"
         binPrm(0) = &H8
         binPrm(1) = 0
         binPrm(2) = 0
@@ -380,6 +379,7 @@ Partial Public Class Form1
         binPrm(8) = 0
 
         strRsp = ""
+        strCmd = "1"
         Wait_Com_Rsp()
         If strRsp = "OK" Then
             TextBox_MsgLine.Text = "RTC Test Data Verify OK"
@@ -399,7 +399,6 @@ Partial Public Class Form1
         intCmdSt = 4
         TextBox_MsgLine.Text = "RTC Write Calendar..."
         Button_Write_Calendar.BackColor = Color.LightGreen
-        strCmd = "1"
         binPrm(0) = &H9
         ' An empty or non-numeric box sends 0. CByte rounds fractions and throws OverflowException
         ' for values outside 0 to 255.
@@ -413,6 +412,7 @@ Partial Public Class Form1
         binPrm(8) = 0
 
         strRsp = ""
+        strCmd = "1"
         Wait_Com_Rsp()
         If strRsp = "OK" Then
             TextBox_MsgLine.Text = "RTC Write Calendar OK"
@@ -428,7 +428,6 @@ Partial Public Class Form1
         intCmdSt = 4
         TextBox_MsgLine.Text = "RTC Calendar Read Start..."
         Button_Read_Calendar.BackColor = Color.LightGreen
-        strCmd = "1"
         binPrm(0) = &HA
         binPrm(1) = 0
         binPrm(2) = 0
@@ -440,6 +439,7 @@ Partial Public Class Form1
         binPrm(8) = 0
 
         strRsp = ""
+        strCmd = "1"
         Wait_Com_Rsp()
         If strRsp = "OK" Then
             TextBox_MsgLine.Text = "RTC Calendar Read Start OK"
@@ -458,10 +458,10 @@ Partial Public Class Form1
         ' A Stop sends strCmd "2" with the same binPrm(0) as the matching start. Only binPrm(0) is
         ' set.
         Button_Read_Calendar.BackColor = Color.Transparent
-        strCmd = "2"
         binPrm(0) = &HA
 
         strRsp = ""
+        strCmd = "2"
         Wait_Com_Rsp()
         If strRsp = "OK" Then
             TextBox_MsgLine.Text = "RTC Calendar Read Stop OK"
@@ -478,7 +478,6 @@ Partial Public Class Form1
         intCmdSt = 4
         TextBox_MsgLine.Text = "Battery Status Read Start..."
         Button_Read_Battery.BackColor = Color.LightGreen
-        strCmd = "1"
         binPrm(0) = &HC
         binPrm(1) = 0
         binPrm(2) = 0
@@ -490,6 +489,7 @@ Partial Public Class Form1
         binPrm(8) = 0
 
         strRsp = ""
+        strCmd = "1"
         Wait_Com_Rsp()
         If strRsp = "OK" Then
             TextBox_MsgLine.Text = "Battery Status Read Start OK"
@@ -506,10 +506,10 @@ Partial Public Class Form1
         intCmdSt = 4
         TextBox_MsgLine.Text = "Battery Status Read Stop..."
         Button_Read_Battery.BackColor = Color.Transparent
-        strCmd = "2"
         binPrm(0) = &HC
 
         strRsp = ""
+        strCmd = "2"
         Wait_Com_Rsp()
         If strRsp = "OK" Then
             TextBox_MsgLine.Text = "Battery Status Read Stop OK"
@@ -526,7 +526,6 @@ Partial Public Class Form1
         intCmdSt = 4
         TextBox_MsgLine.Text = "Temp Status Read Start..."
         Button_Read_Temp.BackColor = Color.LightGreen
-        strCmd = "1"
         binPrm(0) = &HD
         binPrm(1) = 0
         binPrm(2) = 0
@@ -538,6 +537,7 @@ Partial Public Class Form1
         binPrm(8) = 0
 
         strRsp = ""
+        strCmd = "1"
         Wait_Com_Rsp()
         If strRsp = "OK" Then
             TextBox_MsgLine.Text = "Temp Status Read Start OK"
@@ -554,10 +554,10 @@ Partial Public Class Form1
         intCmdSt = 4
         TextBox_MsgLine.Text = "Temp Status Read Stop..."
         Button_Read_Temp.BackColor = Color.Transparent
-        strCmd = "2"
         binPrm(0) = &HD
 
         strRsp = ""
+        strCmd = "2"
         Wait_Com_Rsp()
         If strRsp = "OK" Then
             TextBox_MsgLine.Text = "Temp Status Read Stop OK"
@@ -574,7 +574,6 @@ Partial Public Class Form1
         intCmdSt = 4
         TextBox_MsgLine.Text = "Dipsw Status Read Start..."
         Button_Read_Dipsw.BackColor = Color.LightGreen
-        strCmd = "1"
         binPrm(0) = &HE
         binPrm(1) = 0
         binPrm(2) = 0
@@ -586,6 +585,7 @@ Partial Public Class Form1
         binPrm(8) = 0
 
         strRsp = ""
+        strCmd = "1"
         Wait_Com_Rsp()
         If strRsp = "OK" Then
             TextBox_MsgLine.Text = "Dipsw Status Read Start OK"
@@ -602,10 +602,10 @@ Partial Public Class Form1
         intCmdSt = 4
         TextBox_MsgLine.Text = "Dipsw Status Read Stop..."
         Button_Read_Dipsw.BackColor = Color.Transparent
-        strCmd = "2"
         binPrm(0) = &HE
 
         strRsp = ""
+        strCmd = "2"
         Wait_Com_Rsp()
         If strRsp = "OK" Then
             TextBox_MsgLine.Text = "Dipsw Status Read Stop OK"
@@ -625,7 +625,6 @@ Partial Public Class Form1
         intCmdSt = 4
         TextBox_MsgLine.Text = "SDRAM Test Start..."
         Button_SDRAM_Start_Stop.BackColor = Color.LightGreen
-        strCmd = "1"
         binPrm(0) = &H5
         Dim intSdrSize As Integer
         ' Val gives 0 for empty or non-numeric text and stops at the first non-numeric character,
@@ -646,6 +645,7 @@ Partial Public Class Form1
         binPrm(8) = 0
 
         strRsp = ""
+        strCmd = "1"
         Wait_Com_Rsp()
         If strRsp = "OK" Then
             TextBox_MsgLine.Text = "SDRAM Test Start OK"
@@ -662,10 +662,10 @@ Partial Public Class Form1
         intCmdSt = 4
         TextBox_MsgLine.Text = "SDRAM Test Stop..."
         Button_SDRAM_Start_Stop.BackColor = Color.Transparent
-        strCmd = "2"
         binPrm(0) = &H5
 
         strRsp = ""
+        strCmd = "2"
         Wait_Com_Rsp()
         If strRsp = "OK" Then
             TextBox_MsgLine.Text = "SDRAM Test Stop OK"
@@ -685,7 +685,6 @@ Partial Public Class Form1
         intCmdSt = 4
         TextBox_MsgLine.Text = "EEPROM Test Start..."
         Button_EEPROM_Start_Stop.BackColor = Color.LightGreen
-        strCmd = "1"
         binPrm(0) = &H6
         Dim intSdrSize As Integer
         intSdrSize = CInt(Val(TextBox_EEPROM_Num.Text))
@@ -700,6 +699,7 @@ Partial Public Class Form1
         binPrm(8) = 0
 
         strRsp = ""
+        strCmd = "1"
         Wait_Com_Rsp()
         If strRsp = "OK" Then
             TextBox_MsgLine.Text = "EEPROM Test Start OK"
@@ -715,10 +715,10 @@ Partial Public Class Form1
         intCmdSt = 4
         TextBox_MsgLine.Text = "EEPROM Test Stop..."
         Button_EEPROM_Start_Stop.BackColor = Color.Transparent
-        strCmd = "2"
         binPrm(0) = &H6
 
         strRsp = ""
+        strCmd = "2"
         Wait_Com_Rsp()
         If strRsp = "OK" Then
             TextBox_MsgLine.Text = "EEPROM Test Stop OK"
@@ -739,7 +739,6 @@ Partial Public Class Form1
         intCmdSt = 4
         TextBox_MsgLine.Text = "USB Memory Test Start..."
         Button_USBM_Start_Stop.BackColor = Color.LightGreen
-        strCmd = "1"
         binPrm(0) = &H10
         Dim intSdrSize As Integer
         intSdrSize = CInt(Val(TextBox_USBM_Num.Text))
@@ -754,6 +753,7 @@ Partial Public Class Form1
         binPrm(8) = 0
 
         strRsp = ""
+        strCmd = "1"
         Wait_Com_Rsp()
         If strRsp = "OK" Then
             TextBox_MsgLine.Text = "USB Memory Test Start OK"
@@ -770,10 +770,10 @@ Partial Public Class Form1
         intCmdSt = 4
         TextBox_MsgLine.Text = "USB Memory Test Stop..."
         Button_USBM_Start_Stop.BackColor = Color.Transparent
-        strCmd = "2"
         binPrm(0) = &H10
 
         strRsp = ""
+        strCmd = "2"
         Wait_Com_Rsp()
         If strRsp = "OK" Then
             TextBox_MsgLine.Text = "USB Memory Test Stop OK"
@@ -792,7 +792,6 @@ Partial Public Class Form1
         intCmdSt = 4
         Button_RS232C_Start_Stop.BackColor = Color.LightGreen
         TextBox_MsgLine.Text = "RS-232C Test Start..."
-        strCmd = "1"
         binPrm(0) = &H13
         binPrm(1) = 0
         binPrm(2) = 0
@@ -804,6 +803,7 @@ Partial Public Class Form1
         binPrm(8) = 0
 
         strRsp = ""
+        strCmd = "1"
         Wait_Com_Rsp()
         If strRsp = "OK" Then
             TextBox_MsgLine.Text = "RS-232C Test Start OK"
@@ -849,7 +849,6 @@ Partial Public Class Form1
         intCmdSt = 4
         Button_WDT_Reset.BackColor = Color.LightGreen
         TextBox_MsgLine.Text = "WDT Test Start..."
-        strCmd = "1"
         binPrm(0) = &HB
         binPrm(1) = 0
         binPrm(2) = 0
@@ -861,6 +860,7 @@ Partial Public Class Form1
         binPrm(8) = 0
 
         strRsp = ""
+        strCmd = "1"
         Wait_Com_Rsp()
         If strRsp = "OK" Then
             TextBox_MsgLine.Text = "WDT Test Start OK"
@@ -885,7 +885,6 @@ Partial Public Class Form1
         intCmdSt = 4
         TextBox_MsgLine.Text = "USB Device Test Start..."
         Button_USBD_Start_Stop.BackColor = Color.LightGreen
-        strCmd = "1"
         binPrm(0) = &H11
         binPrm(1) = 0
         binPrm(2) = 0
@@ -897,6 +896,7 @@ Partial Public Class Form1
         binPrm(8) = 0
 
         strRsp = ""
+        strCmd = "1"
         Wait_Com_Rsp()
         If strRsp = "OK" Then
             TextBox_MsgLine.Text = "USB Device Test Start OK"
@@ -921,10 +921,10 @@ Partial Public Class Form1
         intCmdSt = 4
         TextBox_MsgLine.Text = "USB Device Test Stop..."
         Button_USBD_Start_Stop.BackColor = Color.Transparent
-        strCmd = "2"
         binPrm(0) = &H11
 
         strRsp = ""
+        strCmd = "2"
         Wait_Com_Rsp()
         If strRsp = "OK" Then
             TextBox_MsgLine.Text = "USB Device Test Stop OK"
@@ -948,7 +948,6 @@ Partial Public Class Form1
         intCmdSt = 4
         TextBox_MsgLine.Text = "Ethernet Test Start..."
         Button_ETH_Start_Stop.BackColor = Color.LightGreen
-        strCmd = "1"
         binPrm(0) = &HF
         binPrm(1) = 0
         binPrm(2) = 0
@@ -960,6 +959,7 @@ Partial Public Class Form1
         binPrm(8) = 0
 
         strRsp = ""
+        strCmd = "1"
         Wait_Com_Rsp()
         If strRsp = "OK" Then
             TextBox_MsgLine.Text = "Ethernet Test Start OK"
@@ -984,10 +984,10 @@ Partial Public Class Form1
         intCmdSt = 4
         TextBox_MsgLine.Text = "Ethernet Test Stop..."
         Button_ETH_Start_Stop.BackColor = Color.Transparent
-        strCmd = "2"
         binPrm(0) = &HF
 
         strRsp = ""
+        strCmd = "2"
         Wait_Com_Rsp()
         If strRsp = "OK" Then
             TextBox_MsgLine.Text = "Ethernet Test Stop OK"

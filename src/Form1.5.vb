@@ -28,7 +28,6 @@ Partial Public Class Form1
         intCmdSt = 4
         TextBox_MsgLine.Text = "SD Card Test Start..."
         Button_SDC_Start_Stop.BackColor = Color.LightGreen
-        strCmd = "1"
         ' Byte 0 selects the test, and Test_SDC_Stop sends the same &H12. binPrm needs at least
         ' nine elements before this runs.
         binPrm(0) = &H12
@@ -47,6 +46,7 @@ Partial Public Class Form1
         ' as this command's result. Anything other than exactly "OK", including an empty reply, is
         ' shown as NG.
         strRsp = ""
+        strCmd = "1"
         Call Wait_Com_Rsp()
         If strRsp = "OK" Then
             TextBox_MsgLine.Text = "SD Card Test Start OK"
@@ -62,11 +62,11 @@ Partial Public Class Form1
         intCmdSt = 4
         TextBox_MsgLine.Text = "SD Card Test Stop..."
         Button_SDC_Start_Stop.BackColor = Color.Transparent
-        strCmd = "2"
         ' Only byte 0 is written here. Bytes 1 to 8 still hold whatever the last start command
         ' left in them.
         binPrm(0) = &H12
         strRsp = ""
+        strCmd = "2"
         Call Wait_Com_Rsp()
         If strRsp = "OK" Then
             TextBox_MsgLine.Text = "SD Card Test Stop OK"

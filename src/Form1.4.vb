@@ -401,13 +401,19 @@ Partial Public Class Form1
         Button_Write_Calendar.BackColor = Color.LightGreen
         binPrm(0) = &H9
         ' An empty or non-numeric box sends 0. CByte rounds fractions and throws OverflowException
-        ' for values outside 0 to 255.
-        binPrm(1) = CByte(Val(TextBox_RTC_Write_Year.Text))
-        binPrm(2) = CByte(Val(TextBox_RTC_Write_Month.Text))
-        binPrm(3) = CByte(Val(TextBox_RTC_Write_Day.Text))
-        binPrm(4) = CByte(Val(TextBox_RTC_Write_Hour.Text))
-        binPrm(5) = CByte(Val(TextBox_RTC_Write_Min.Text))
-        binPrm(6) = CByte(Val(TextBox_RTC_Write_Sec.Text))
+        ' for values outside 0 to 255: such a write is NG and nothing is sent.
+        Try
+            binPrm(1) = CByte(Val(TextBox_RTC_Write_Year.Text))
+            binPrm(2) = CByte(Val(TextBox_RTC_Write_Month.Text))
+            binPrm(3) = CByte(Val(TextBox_RTC_Write_Day.Text))
+            binPrm(4) = CByte(Val(TextBox_RTC_Write_Hour.Text))
+            binPrm(5) = CByte(Val(TextBox_RTC_Write_Min.Text))
+            binPrm(6) = CByte(Val(TextBox_RTC_Write_Sec.Text))
+        Catch ex As OverflowException
+            TextBox_MsgLine.Text = "RTC Write Calendar NG"
+            intCmdSt = 0
+            Exit Sub
+        End Try
         binPrm(7) = 0
         binPrm(8) = 0
 
@@ -629,16 +635,22 @@ Partial Public Class Form1
         Dim intSdrSize As Integer
         ' Val gives 0 for empty or non-numeric text and stops at the first non-numeric character,
         ' so "12abc" reads as 12. CInt throws OverflowException when the value is outside Integer
-        ' range.
-        intSdrSize = CInt(Val(TextBox_SDRAM_Num.Text))
-        ' Splits the count into four bytes, lowest first. For 70000 (&H11170) this gives
-        ' binPrm(1)=&H70, binPrm(2)=&H11, binPrm(3)=&H01 and binPrm(4)=0. For a non-negative count
-        ' the chained Mod terms reduce to Mod &H100. "/" is floating division here, so Int is what
-        ' drops the fraction.
-        binPrm(1) = Int(intSdrSize Mod &H1000000 Mod &H10000 Mod &H100)
-        binPrm(2) = Int((intSdrSize Mod &H1000000 Mod &H10000) / &H100)
-        binPrm(3) = Int((intSdrSize Mod &H1000000) / &H10000)
-        binPrm(4) = Int(intSdrSize / &H1000000)
+        ' range, and so does a negative count below: such a start is NG and nothing is sent.
+        Try
+            intSdrSize = CInt(Val(TextBox_SDRAM_Num.Text))
+            ' Splits the count into four bytes, lowest first. For 70000 (&H11170) this gives
+            ' binPrm(1)=&H70, binPrm(2)=&H11, binPrm(3)=&H01 and binPrm(4)=0. For a non-negative
+            ' count the chained Mod terms reduce to Mod &H100. "/" is floating division here, so
+            ' Int is what drops the fraction.
+            binPrm(1) = Int(intSdrSize Mod &H1000000 Mod &H10000 Mod &H100)
+            binPrm(2) = Int((intSdrSize Mod &H1000000 Mod &H10000) / &H100)
+            binPrm(3) = Int((intSdrSize Mod &H1000000) / &H10000)
+            binPrm(4) = Int(intSdrSize / &H1000000)
+        Catch ex As OverflowException
+            TextBox_MsgLine.Text = "SDRAM Test Start NG"
+            intCmdSt = 0
+            Exit Sub
+        End Try
         binPrm(5) = 0
         binPrm(6) = 0
         binPrm(7) = 0
@@ -687,12 +699,18 @@ Partial Public Class Form1
         Button_EEPROM_Start_Stop.BackColor = Color.LightGreen
         binPrm(0) = &H6
         Dim intSdrSize As Integer
-        intSdrSize = CInt(Val(TextBox_EEPROM_Num.Text))
-        ' Same four-byte, lowest-first split as in Test_SDRAM_Start.
-        binPrm(1) = Int(intSdrSize Mod &H1000000 Mod &H10000 Mod &H100)
-        binPrm(2) = Int((intSdrSize Mod &H1000000 Mod &H10000) / &H100)
-        binPrm(3) = Int((intSdrSize Mod &H1000000) / &H10000)
-        binPrm(4) = Int(intSdrSize / &H1000000)
+        Try
+            intSdrSize = CInt(Val(TextBox_EEPROM_Num.Text))
+            ' Same four-byte, lowest-first split as in Test_SDRAM_Start.
+            binPrm(1) = Int(intSdrSize Mod &H1000000 Mod &H10000 Mod &H100)
+            binPrm(2) = Int((intSdrSize Mod &H1000000 Mod &H10000) / &H100)
+            binPrm(3) = Int((intSdrSize Mod &H1000000) / &H10000)
+            binPrm(4) = Int(intSdrSize / &H1000000)
+        Catch ex As OverflowException
+            TextBox_MsgLine.Text = "EEPROM Test Start NG"
+            intCmdSt = 0
+            Exit Sub
+        End Try
         binPrm(5) = 0
         binPrm(6) = 0
         binPrm(7) = 0
@@ -741,12 +759,18 @@ Partial Public Class Form1
         Button_USBM_Start_Stop.BackColor = Color.LightGreen
         binPrm(0) = &H10
         Dim intSdrSize As Integer
-        intSdrSize = CInt(Val(TextBox_USBM_Num.Text))
-        ' Same four-byte, lowest-first split as in Test_SDRAM_Start.
-        binPrm(1) = Int(intSdrSize Mod &H1000000 Mod &H10000 Mod &H100)
-        binPrm(2) = Int((intSdrSize Mod &H1000000 Mod &H10000) / &H100)
-        binPrm(3) = Int((intSdrSize Mod &H1000000) / &H10000)
-        binPrm(4) = Int(intSdrSize / &H1000000)
+        Try
+            intSdrSize = CInt(Val(TextBox_USBM_Num.Text))
+            ' Same four-byte, lowest-first split as in Test_SDRAM_Start.
+            binPrm(1) = Int(intSdrSize Mod &H1000000 Mod &H10000 Mod &H100)
+            binPrm(2) = Int((intSdrSize Mod &H1000000 Mod &H10000) / &H100)
+            binPrm(3) = Int((intSdrSize Mod &H1000000) / &H10000)
+            binPrm(4) = Int(intSdrSize / &H1000000)
+        Catch ex As OverflowException
+            TextBox_MsgLine.Text = "USB Memory Test Start NG"
+            intCmdSt = 0
+            Exit Sub
+        End Try
         binPrm(5) = 0
         binPrm(6) = 0
         binPrm(7) = 0

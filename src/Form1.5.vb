@@ -32,12 +32,19 @@ Partial Public Class Form1
         ' nine elements before this runs.
         binPrm(0) = &H12
         ' Val gives 0 for empty or non-numeric text, so a blank count box still sends a start
-        ' command. The result is stored as Integer, and the bytes below come from it.
-        Dim temp As Integer = Val(TextBox_SDC_Num.Text)
-        binPrm(1) = Int(temp Mod 16777216 Mod 65536 Mod 256)
-        binPrm(2) = Int((temp Mod 16777216 Mod 65536) / 256)
-        binPrm(3) = Int((temp Mod 16777216) / 65536)
-        binPrm(4) = Int(temp / 16777216)
+        ' command. The result is stored as Integer, and the bytes below come from it. A negative
+        ' count fits no byte: such a start is NG and nothing is sent.
+        Try
+            Dim temp As Integer = Val(TextBox_SDC_Num.Text)
+            binPrm(1) = Int(temp Mod 16777216 Mod 65536 Mod 256)
+            binPrm(2) = Int((temp Mod 16777216 Mod 65536) / 256)
+            binPrm(3) = Int((temp Mod 16777216) / 65536)
+            binPrm(4) = Int(temp / 16777216)
+        Catch ex As OverflowException
+            TextBox_MsgLine.Text = "SD Card Test Start NG"
+            intCmdSt = 0
+            Exit Sub
+        End Try
         binPrm(5) = 0
         binPrm(6) = 0
         binPrm(7) = 0

@@ -55,11 +55,15 @@ Public Class JobTests
         T.OnUi(Sub()
                    T.Ctl("TextBox_RTC_Write_Year").Text = "30"
                    T.Ctl("TextBox_RTC_Write_Month").Text = ""
-                   T.Ctl("TextBox_RTC_Write_Day").Text = "02"
+                   T.Ctl("TextBox_RTC_Write_Day").Text = "-1"
                    T.Ctl("TextBox_RTC_Write_Hour").Text = "03"
                    T.Ctl("TextBox_RTC_Write_Min").Text = "04"
                    T.Ctl("TextBox_RTC_Write_Sec").Text = "05"
                End Sub)
+        ' A value that fits no byte is NG with nothing sent, and the command slot is free again.
+        Assert.Equal("RTC Write Calendar NG", T.Click("Button_Write_Calendar"))
+        Assert.True(Tester.WaitFor(Function() T.Text("TextBox_MsgLine") = "Polling OK"))
+        T.SetText("TextBox_RTC_Write_Day", "02")
         ' An empty box sends 0, and month 0 makes no date: the board refuses it and goes on answering.
         Assert.Equal("RTC Write Calendar NG", T.Click("Button_Write_Calendar"))
         Assert.True(Tester.WaitFor(Function() T.Text("TextBox_MsgLine") = "Polling OK" AndAlso Not T.Green("Button_Write_Calendar")))
@@ -92,6 +96,10 @@ Public Class JobTests
     Public Sub CountTestReachesItsNumAndRunsUntilStoppedWithoutOne(group As String, message As String)
         Dim button = "Button_" & group & "_Start_Stop", ok = "TextBox_" & group & "_OK"
         T.Click("Button_" & group & "_Counter_Clear")
+        ' A negative count fits no byte: NG with nothing sent, and the next poll turns the button back.
+        T.SetText("TextBox_" & group & "_Num", "-1")
+        Assert.Equal(message & " Start NG", T.Click(button))
+        Assert.True(Tester.WaitFor(Function() T.Text("TextBox_MsgLine") = "Polling OK" AndAlso Not T.Green(button)))
         T.SetText("TextBox_" & group & "_Num", "3")
         Assert.Equal(message & " Start OK", T.Click(button))
         Assert.True(Tester.WaitFor(Function() T.Text(ok) = "3" AndAlso Not T.Green(button)))

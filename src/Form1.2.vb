@@ -428,7 +428,13 @@ Partial Public Class Form1
         Dim u As System.Net.Sockets.UdpClient = DirectCast(AR.AsyncState, UDPState).u
         Dim e As System.Net.IPEndPoint = DirectCast(AR.AsyncState, UDPState).e
         Dim buffer() As Byte
-        buffer = u.EndReceive(AR, e)
+        ' A failed receive, such as on a reset or closed socket, leaves rcvUdpDataLen as it is, so
+        ' the waiting step times out and sends again.
+        Try
+            buffer = u.EndReceive(AR, e)
+        Catch
+            Exit Sub
+        End Try
         rcvUdpDataLen = buffer.Length
         ' A reply of the wrong length still updates rcvUdpDataLen but leaves rcvUdpData unchanged.
         If rcvUdpDataLen = sndUdpDataLen Then
@@ -460,11 +466,12 @@ Partial Public Class Form1
                     rcvUdpDataLen = 0
                     intUdpTimeOut = 300
                     intUdpTimeCount = 0
-                    intTest0F_retry = 0
                     intTest0F_snd_retry = 0
 
                     udp_State.u.Send(sndUdpData, sndUdpDataLen, My.Settings.BoardAddress, 50001)
                     udp_State.u.BeginReceive(New AsyncCallback(AddressOf udp_rcv_callback), udp_State)
+                    ' Reset only after a send that did not throw, so that step 6 counts failures.
+                    intTest0F_retry = 0
                     intTest0F_step = 3
 
                 Case 3
@@ -552,7 +559,9 @@ Partial Public Class Form1
 
                 Case 5
                     intTest0F_ct = IncrementCounter(intTest0F_ct)
-                    If intTest0F_num = intTest0F_ct Then
+                    ' The count may pass intTest0F_num on a non-response, so the run ends at or past
+                    ' it. A Num of 0 runs until stopped.
+                    If intTest0F_num > 0 And intTest0F_ct >= intTest0F_num Then
                         ' Waits until no other user holds the command slot, then claims it with 4.
                         ' It waits for Com_Thread to set strRsp, then releases the slot.
                         Do Until intCmdSt = 0
@@ -578,6 +587,7 @@ Partial Public Class Form1
 
                     intTest0F_retry = IncrementCounter(intTest0F_retry)
                     If intTest0F_retry > 500 Then
+                        intTest0F_retry = 0
                         intTest0F_non_rsp = IncrementCounter(intTest0F_non_rsp)
                         intTest0F_ct = IncrementCounter(intTest0F_ct)
                     End If
@@ -587,7 +597,8 @@ Partial Public Class Form1
 
         Catch
 
-            ' Any exception moves to step 6, which counts the attempt and resends from step 2.
+            ' Any exception moves to step 6, which counts each 501st failure in a row as a
+            ' non-response and resends from step 2.
             intTest0F_step = 6
 
         Finally

@@ -88,8 +88,9 @@ Partial Public Class Form1
 
                 Case 5
                     intTest11_ct = IncrementCounter(intTest11_ct)
-                    ' The run ends only when the count equals intTest11_num exactly.
-                    If intTest11_num = intTest11_ct Then
+                    ' The count may pass intTest11_num on a timeout or in recovery, so the run ends
+                    ' at or past it. A Num of 0 runs until stopped.
+                    If intTest11_num > 0 And intTest11_ct >= intTest11_num Then
                         '中断コマンド発行
                         Do While intCmdSt <> 0
                             System.Threading.Thread.Sleep(100)
@@ -170,7 +171,11 @@ Partial Public Class Form1
                 Case 2
                     ' CTS must follow RTS high and then low, each within 300 ticks of about 10 ms
                     ' (about 3 s), before any data is sent; a timeout counts a no-response round
-                    ' and restarts here.
+                    ' and restarts here. The port is opened here, as step 10 closes it.
+                    If comPort.IsOpen = False Then
+                        comPort.Open()
+                        System.Threading.Thread.Sleep(1000)
+                    End If
                     comPort.RtsEnable = True
                     intTimeOut = 300
                     intTimeCount = 0
@@ -211,10 +216,6 @@ Partial Public Class Form1
                     End If
 
                 Case 6
-                    If comPort.IsOpen = False Then
-                        comPort.Open()
-                        System.Threading.Thread.Sleep(1000)
-                    End If
                     sndDataLen = 256
                     rcvDataLen = 0
                     comPort.DiscardInBuffer()
@@ -267,7 +268,8 @@ Partial Public Class Form1
                 Case 9
                     'Finished
                     intTest13_ct = IncrementCounter(intTest13_ct)
-                    If intTest13_num = intTest13_ct Then
+                    ' Ends at or past intTest13_num, as in the USB test.
+                    If intTest13_num > 0 And intTest13_ct >= intTest13_num Then
                         blnTest13 = False
                         intCmdSt = 0
                         intTest13_step = 0

@@ -99,16 +99,20 @@ Public Class RuleTests
         Return data.Select(Function(b) CByte(b Xor 1)).ToArray()
     End Function
 
-    <Fact>
-    Public Sub AUsbEchoThatDiffersCountsVerifyNg()
+    ' An echo that differs counts verify NG. A first block left unanswered reaches Num 1 as a
+    ' non-response, where no end check runs: the run ends on the next round, which passes.
+    <Theory>
+    <InlineData(True, "0 1 0")>
+    <InlineData(False, "1 0 1")>
+    Public Sub AUsbRunOfOneCountsItsRoundsAndEnds(differs As Boolean, counts As String)
         Using far As New FarEnd("/dev/ttyUSB9")
-            far.Reply = AddressOf Flipped
+            far.Reply = Function(data) If(differs, Flipped(data), If(far.Log.Length > 256, data, Nothing))
             T.PickPort("ComboBox2", "/dev/ttyUSB9")
             T.Click("Button_USBD_Counter_Clear")
             T.SetText("TextBox_USBD_Num", "1")
             Assert.Equal("USB Device Test Start OK", T.Click("Button_USBD_Start_Stop"))
             Assert.True(Tester.WaitFor(Function() Not T.Green("Button_USBD_Start_Stop")))
-            Assert.Equal("0 1 0", T.Text("TextBox_USBD_OK") & " " & T.Text("TextBox_USBD_Verify_NG") & " " & T.Text("TextBox_USBD_Non_Rsp"))
+            Assert.Equal(counts, T.Text("TextBox_USBD_OK") & " " & T.Text("TextBox_USBD_Verify_NG") & " " & T.Text("TextBox_USBD_Non_Rsp"))
             T.PickPort("ComboBox2", "COM2")
         End Using
     End Sub
@@ -158,6 +162,50 @@ Public Class RuleTests
                 Tester.Settings("BoardAddress") = "127.0.0.2"
             End Try
         End Using
+    End Sub
+
+    ' As in the USB run, the first round reaches Num 1 as a non-response and the run ends later.
+    <Fact>
+    Public Sub AnRs232cRunGoesOnAfterItsPortIsPluggedInAgain()
+        ' The far end ACKs the start, leaves polls and, until echo is set, the data unanswered.
+        Dim echo = False
+        Dim answer As Func(Of Byte(), Byte()) = Function(data) If(FarEnd.Command(data) = &H31, {&H6}, If(FarEnd.Command(data) = &H33 OrElse Not echo, Nothing, data))
+        Dim far As New FarEnd("/dev/ttyUSB12") With {.Reply = answer}
+        T.PickPort("ComboBox1", "/dev/ttyUSB12")
+        T.Click("Button_RS232C_Counter_Clear")
+        T.SetText("TextBox_RS232C_Num", "1")
+        Dim run = T.Form.BeginInvoke(Sub() T.Click("Button_RS232C_Start_Stop"))
+        Try
+            Assert.True(Tester.WaitFor(Function() Tester.Field("intTest13_non_rsp") = 1))
+            ' Unplugged, a write fails and recovery waits for the port; plugged in, it echoes.
+            far.Dispose()
+            Assert.True(Tester.WaitFor(Function() Tester.Field("intTest13_step") = 10))
+            echo = True
+            far = New FarEnd("/dev/ttyUSB12") With {.Reply = answer}
+            Assert.True(run.AsyncWaitHandle.WaitOne(20000))
+            Assert.Equal({1, 0}, {"ok", "verify"}.Select(Function(c) CInt(Tester.Field("intTest13_" & c))))
+        Finally
+            Tester.SetField("blnTest13", False)
+            T.PickPort("ComboBox1", "COM1")
+            far.Dispose()
+        End Try
+        Assert.True(Tester.WaitFor(Function() T.Text("TextBox_MsgLine") = "Polling OK"))
+    End Sub
+
+    <Fact>
+    Public Sub AnEthernetSendThatKeepsFailingCountsANonResponse()
+        ' An address of the other family makes every send throw at once, as with the network down.
+        Tester.Settings("BoardAddress") = "::1"
+        Try
+            T.Click("Button_ETH_Counter_Clear")
+            T.SetText("TextBox_ETH_Num", "1")
+            Assert.Equal("Ethernet Test Start OK", T.Click("Button_ETH_Start_Stop"))
+            Assert.True(Tester.WaitFor(Function() Tester.Field("intTest0F_non_rsp") = 1))
+        Finally
+            Tester.Settings("BoardAddress") = "127.0.0.2"
+        End Try
+        Assert.True(Tester.WaitFor(Function() Not T.Green("Button_ETH_Start_Stop")))
+        Assert.Equal("1 0 1", T.Text("TextBox_ETH_OK") & " " & T.Text("TextBox_ETH_Verify_NG") & " " & T.Text("TextBox_ETH_Non_Rsp"))
     End Sub
 
 End Class

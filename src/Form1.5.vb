@@ -245,16 +245,15 @@ Partial Public Class Form1
         'ComboBox1セレクト時ＣＯＭポートの設定
         Try
             ' SerialPort does not allow PortName to change while the port is open, so the port is
-            ' closed first. The empty Catch means a port that fails to open is left closed with no
-            ' message.
+            ' closed first. A port that fails to open is left closed, and the reason is shown.
             If comPort.IsOpen() = True Then
                 comPort.Close()
             End If
             strComPort_com = ComboBox1.Text
             comPort.PortName = strComPort_com
             comPort.Open()
-        Catch
-
+        Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -268,8 +267,8 @@ Partial Public Class Form1
             strComPort_usb = ComboBox2.Text
             usbPort.PortName = strComPort_usb
             usbPort.Open()
-        Catch
-
+        Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 

@@ -176,7 +176,7 @@ Partial Public Class Form1
         Select Case Mid(cmd, 1, 1)
             Case "1"
                 sndDataLen = 13
-                sndData(0) = &H2
+                sndData(0) = STX
                 sndData(1) = &H31
                 sndData(2) = binPrm(0)
                 sndData(3) = binPrm(1)
@@ -187,76 +187,76 @@ Partial Public Class Form1
                 sndData(8) = binPrm(6)
                 sndData(9) = binPrm(7)
                 sndData(10) = binPrm(8)
-                sndData(11) = &H3
+                sndData(11) = ETX
                 sndData(12) = sum_Make(sndData, 1, 11)
                 rcvDataLen = 1
 
             Case "2"
                 sndDataLen = 5
-                sndData(0) = &H2
+                sndData(0) = STX
                 sndData(1) = &H32
                 sndData(2) = binPrm(0)
-                sndData(3) = &H3
+                sndData(3) = ETX
                 sndData(4) = sum_Make(sndData, 1, 3)
                 rcvDataLen = 1
 
             Case "3"
                 sndDataLen = 4
-                sndData(0) = &H2
+                sndData(0) = STX
                 sndData(1) = &H33
-                sndData(2) = &H3
+                sndData(2) = ETX
                 sndData(3) = sum_Make(sndData, 1, 2)
                 rcvDataLen = 209
 
             Case "4"
                 sndDataLen = 5
-                sndData(0) = &H2
+                sndData(0) = STX
                 sndData(1) = &H34
                 sndData(2) = binPrm(0)
-                sndData(3) = &H3
+                sndData(3) = ETX
                 sndData(4) = sum_Make(sndData, 1, 3)
                 rcvDataLen = 1
 
             Case "5"
                 sndDataLen = 67
-                sndData(0) = &H2
+                sndData(0) = STX
                 sndData(1) = &H35
                 ' Command "5" carries 63 parameter bytes in 2..64, ETX at 65 and the sum at 66, 67
                 ' bytes in all.
                 For i = 0 To 62
                     sndData(2 + i) = binPrm(0 + i)
                 Next
-                sndData(65) = &H3
+                sndData(65) = ETX
                 sndData(66) = sum_Make(sndData, 1, 65)
                 rcvDataLen = 1
 
             Case "6"
                 sndDataLen = 4
-                sndData(0) = &H2
+                sndData(0) = STX
                 sndData(1) = &H36
-                sndData(2) = &H3
+                sndData(2) = ETX
                 sndData(3) = sum_Make(sndData, 1, 2)
                 rcvDataLen = 85
 
             Case "7"
                 sndDataLen = 12
-                sndData(0) = &H2
+                sndData(0) = STX
                 sndData(1) = &H37
                 For i = 0 To 7
                     sndData(2 + i) = binPrm(0 + i)
                 Next
-                sndData(10) = &H3
+                sndData(10) = ETX
                 sndData(11) = sum_Make(sndData, 1, 10)
                 rcvDataLen = 1
 
             Case "8"
                 sndDataLen = 12
-                sndData(0) = &H2
+                sndData(0) = STX
                 sndData(1) = &H38
                 For i = 0 To 7
                     sndData(2 + i) = binPrm(0 + i)
                 Next
-                sndData(10) = &H3
+                sndData(10) = ETX
                 sndData(11) = sum_Make(sndData, 1, 10)
                 rcvDataLen = 9
 
@@ -297,14 +297,14 @@ Partial Public Class Form1
 
                 If rcvRsp_Chk(cmd) = True Then
                     ' Only replies longer than the single ACK byte are acknowledged. A failed
-                    ' check always gets a single NAK (&H15).
+                    ' check always gets a single NAK.
                     If rcvDataLen > 1 Then
-                        sndData(0) = &H6
+                        sndData(0) = ACK
                         comPort.Write(sndData, 0, 1)
                     End If
                     comCmd_Send = True
                 Else
-                    sndData(0) = &H15
+                    sndData(0) = NAK
                     comPort.Write(sndData, 0, 1)
                     comCmd_Send = False
                 End If
@@ -335,7 +335,7 @@ Partial Public Class Form1
 
         Select Case Mid(cmd, 1, 1)
             Case "1", "2", "4", "5", "7"
-                If rcvData(0) <> &H6 Then
+                If rcvData(0) <> ACK Then
                     rcvRsp_Chk = False
                 Else
                     rcvRsp_Chk = True
@@ -344,7 +344,7 @@ Partial Public Class Form1
                 ' Reply layout is ACK at 0, then an echoed frame with STX at 1, command at 2 and
                 ' ETX at 207, with the sum over 2..207 at 208. That is 209 bytes, which must equal
                 ' rcvDataLen in comCmd_Send.
-                If rcvData(0) <> &H6 Or rcvData(1) <> &H2 Or rcvData(2) <> &H33 Or rcvData(207) <> &H3 Then
+                If rcvData(0) <> ACK Or rcvData(1) <> STX Or rcvData(2) <> &H33 Or rcvData(207) <> ETX Then
                     rcvRsp_Chk = False
                 ElseIf rcvData(208) <> sum_Make(rcvData, 2, 207) Then
                     rcvRsp_Chk = False
@@ -353,7 +353,7 @@ Partial Public Class Form1
                 End If
 
             Case "6"
-                If rcvData(0) <> &H6 Or rcvData(1) <> &H2 Or rcvData(2) <> &H36 Or rcvData(83) <> &H3 Then
+                If rcvData(0) <> ACK Or rcvData(1) <> STX Or rcvData(2) <> &H36 Or rcvData(83) <> ETX Then
                     rcvRsp_Chk = False
                 ElseIf rcvData(84) <> sum_Make(rcvData, 2, 83) Then
                     rcvRsp_Chk = False
@@ -362,7 +362,7 @@ Partial Public Class Form1
                 End If
 
             Case "8"
-                If rcvData(0) <> &H6 Or rcvData(1) <> &H2 Or rcvData(2) <> &H38 Or rcvData(7) <> &H3 Then
+                If rcvData(0) <> ACK Or rcvData(1) <> STX Or rcvData(2) <> &H38 Or rcvData(7) <> ETX Then
                     rcvRsp_Chk = False
                 ElseIf rcvData(8) <> sum_Make(rcvData, 2, 7) Then
                     rcvRsp_Chk = False

@@ -96,7 +96,7 @@ Partial Public Class Form1
                             System.Threading.Thread.Sleep(100)
                         Loop
                         intCmdSt = 4 '中断コマンド発行
-                        binPrm(0) = 17
+                        binPrm(0) = &H11
                         strRsp = ""
                         strCmd = "2"
                         ' Blocks with no time limit until any reply arrives; resetting intCmdSt to

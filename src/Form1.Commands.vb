@@ -32,7 +32,7 @@ Partial Public Class Form1
     Private Sub Button_RTC_Test_Data_Verify_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_RTC_Test_Data_Verify.Click
         Button_Disable()
         blnTestSt = True
-        Test_RTC_Data_Veryfy()
+        Test_RTC_Data_Verify()
         blnTestSt = False
         Button_Enable()
     End Sub
@@ -362,7 +362,7 @@ Partial Public Class Form1
         intCmdSt = 0
 
     End Sub
-    Private Sub Test_RTC_Data_Veryfy()
+    Private Sub Test_RTC_Data_Verify()
         Wait_Com_Idle()
 
         intCmdSt = 4
@@ -632,20 +632,20 @@ Partial Public Class Form1
         TextBox_MsgLine.Text = "SDRAM Test Start..."
         Button_SDRAM_Start_Stop.BackColor = Color.LightGreen
         binPrm(0) = &H5
-        Dim intSdrSize As Integer
+        Dim intNum As Integer
         ' Val gives 0 for empty or non-numeric text and stops at the first non-numeric character,
         ' so "12abc" reads as 12. CInt throws OverflowException when the value is outside Integer
         ' range, and so does a negative count below: such a start is NG and nothing is sent.
         Try
-            intSdrSize = CInt(Val(TextBox_SDRAM_Num.Text))
+            intNum = CInt(Val(TextBox_SDRAM_Num.Text))
             ' Splits the count into four bytes, lowest first. For 70000 (&H11170) this gives
             ' binPrm(1)=&H70, binPrm(2)=&H11, binPrm(3)=&H01 and binPrm(4)=0. For a non-negative
             ' count the chained Mod terms reduce to Mod &H100. "/" is floating division here, so
             ' Int is what drops the fraction.
-            binPrm(1) = Int(intSdrSize Mod &H1000000 Mod &H10000 Mod &H100)
-            binPrm(2) = Int((intSdrSize Mod &H1000000 Mod &H10000) / &H100)
-            binPrm(3) = Int((intSdrSize Mod &H1000000) / &H10000)
-            binPrm(4) = Int(intSdrSize / &H1000000)
+            binPrm(1) = Int(intNum Mod &H1000000 Mod &H10000 Mod &H100)
+            binPrm(2) = Int((intNum Mod &H1000000 Mod &H10000) / &H100)
+            binPrm(3) = Int((intNum Mod &H1000000) / &H10000)
+            binPrm(4) = Int(intNum / &H1000000)
         Catch ex As OverflowException
             TextBox_MsgLine.Text = "SDRAM Test Start NG"
             intCmdSt = 0
@@ -698,14 +698,14 @@ Partial Public Class Form1
         TextBox_MsgLine.Text = "EEPROM Test Start..."
         Button_EEPROM_Start_Stop.BackColor = Color.LightGreen
         binPrm(0) = &H6
-        Dim intSdrSize As Integer
+        Dim intNum As Integer
         Try
-            intSdrSize = CInt(Val(TextBox_EEPROM_Num.Text))
+            intNum = CInt(Val(TextBox_EEPROM_Num.Text))
             ' Same four-byte, lowest-first split as in Test_SDRAM_Start.
-            binPrm(1) = Int(intSdrSize Mod &H1000000 Mod &H10000 Mod &H100)
-            binPrm(2) = Int((intSdrSize Mod &H1000000 Mod &H10000) / &H100)
-            binPrm(3) = Int((intSdrSize Mod &H1000000) / &H10000)
-            binPrm(4) = Int(intSdrSize / &H1000000)
+            binPrm(1) = Int(intNum Mod &H1000000 Mod &H10000 Mod &H100)
+            binPrm(2) = Int((intNum Mod &H1000000 Mod &H10000) / &H100)
+            binPrm(3) = Int((intNum Mod &H1000000) / &H10000)
+            binPrm(4) = Int(intNum / &H1000000)
         Catch ex As OverflowException
             TextBox_MsgLine.Text = "EEPROM Test Start NG"
             intCmdSt = 0
@@ -758,14 +758,14 @@ Partial Public Class Form1
         TextBox_MsgLine.Text = "USB Memory Test Start..."
         Button_USBM_Start_Stop.BackColor = Color.LightGreen
         binPrm(0) = &H10
-        Dim intSdrSize As Integer
+        Dim intNum As Integer
         Try
-            intSdrSize = CInt(Val(TextBox_USBM_Num.Text))
+            intNum = CInt(Val(TextBox_USBM_Num.Text))
             ' Same four-byte, lowest-first split as in Test_SDRAM_Start.
-            binPrm(1) = Int(intSdrSize Mod &H1000000 Mod &H10000 Mod &H100)
-            binPrm(2) = Int((intSdrSize Mod &H1000000 Mod &H10000) / &H100)
-            binPrm(3) = Int((intSdrSize Mod &H1000000) / &H10000)
-            binPrm(4) = Int(intSdrSize / &H1000000)
+            binPrm(1) = Int(intNum Mod &H1000000 Mod &H10000 Mod &H100)
+            binPrm(2) = Int((intNum Mod &H1000000 Mod &H10000) / &H100)
+            binPrm(3) = Int((intNum Mod &H1000000) / &H10000)
+            binPrm(4) = Int(intNum / &H1000000)
         Catch ex As OverflowException
             TextBox_MsgLine.Text = "USB Memory Test Start NG"
             intCmdSt = 0

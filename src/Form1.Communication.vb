@@ -22,9 +22,9 @@ Partial Public Class Form1
         '----- find COM post 
         Dim compts() As String = System.IO.Ports.SerialPort.GetPortNames()
         ' UBound of an empty array is -1, so with no ports the loop runs zero times.
-        Dim Port_Ct As Integer = UBound(compts)
+        Dim LastPortIndex As Integer = UBound(compts)
         Dim i As Integer
-        For i = 0 To Port_Ct
+        For i = 0 To LastPortIndex
             ComboBox1.Items.Insert(i, compts(i))
             ComboBox2.Items.Insert(i, compts(i))
         Next i
@@ -315,9 +315,9 @@ Partial Public Class Form1
         Catch
 
             compts = System.IO.Ports.SerialPort.GetPortNames()
-            Dim Port_Ct As Integer = UBound(compts)
+            Dim LastPortIndex As Integer = UBound(compts)
             Dim k As Integer
-            For k = 0 To Port_Ct
+            For k = 0 To LastPortIndex
                 ' IndexOf = 0 matches any listed name that starts with strComPort_com. Closing the
                 ' port lets the next call reopen it at the IsOpen check.
                 If compts(k).IndexOf(strComPort_com) = 0 Then

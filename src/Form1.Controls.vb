@@ -35,11 +35,11 @@ Partial Public Class Form1
         ' command. The result is stored as Integer, and the bytes below come from it. A negative
         ' count fits no byte: such a start is NG and nothing is sent.
         Try
-            Dim temp As Integer = Val(TextBox_SDC_Num.Text)
-            binPrm(1) = Int(temp Mod 16777216 Mod 65536 Mod 256)
-            binPrm(2) = Int((temp Mod 16777216 Mod 65536) / 256)
-            binPrm(3) = Int((temp Mod 16777216) / 65536)
-            binPrm(4) = Int(temp / 16777216)
+            Dim intNum As Integer = Val(TextBox_SDC_Num.Text)
+            binPrm(1) = Int(intNum Mod 16777216 Mod 65536 Mod 256)
+            binPrm(2) = Int((intNum Mod 16777216 Mod 65536) / 256)
+            binPrm(3) = Int((intNum Mod 16777216) / 65536)
+            binPrm(4) = Int(intNum / 16777216)
         Catch ex As OverflowException
             TextBox_MsgLine.Text = "SD Card Test Start NG"
             intCmdSt = 0
@@ -298,15 +298,15 @@ Partial Public Class Form1
     Private Sub Button_COM_Update_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_COM_Update.Click
         ComboBox1.Items.Clear()
         ComboBox2.Items.Clear()
-        Dim intYX As Integer
-        Dim intYMax As Integer
+        Dim ComPortIndex As Integer
+        Dim LastPortIndex As Integer
         Dim strPortNames() As String = IO.Ports.SerialPort.GetPortNames()
         ' GetPortNames returns an empty array when no ports exist. UBound is then -1 and the loop
         ' adds nothing. Both lists get the same names in the same order.
-        intYMax = UBound(strPortNames)
-        For intYX = 0 To intYMax
-            ComboBox1.Items.Insert(intYX, strPortNames(intYX))
-            ComboBox2.Items.Insert(intYX, strPortNames(intYX))
+        LastPortIndex = UBound(strPortNames)
+        For ComPortIndex = 0 To LastPortIndex
+            ComboBox1.Items.Insert(ComPortIndex, strPortNames(ComPortIndex))
+            ComboBox2.Items.Insert(ComPortIndex, strPortNames(ComPortIndex))
         Next
     End Sub
 

@@ -161,7 +161,7 @@ Partial Public Class Form1
     End Sub
 
     '
-    ' Test 09 USB Device Test Test
+    ' Test 09 USB Device Test
     '
     Private Sub Button_USBD_Start_Stop_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_USBD_Start_Stop.Click
         Button_Disable()
@@ -623,7 +623,7 @@ Partial Public Class Form1
     End Sub
 
     '
-    ' Test 05 SD-RAM BYTE TEST
+    ' Test 06 SD-RAM BYTE TEST
     '
     Private Sub Test_SDRAM_Start()
         Wait_Com_Idle()

@@ -443,7 +443,7 @@ Partial Public Class Form1
 
     End Sub
 
-    '-----test RAM  
+    '-----Ethernet test
     Private Shared Sub Test_0F()
 
         Dim i As Integer

@@ -9,10 +9,6 @@ Partial Public Class Form1
     '-----------------------------------------------------------------------------
     ' オブジェクト宣言
     '-----------------------------------------------------------------------------
-
-    '-----------------------------------------------------------------------------
-    ' オブジェクト宣言
-    '-----------------------------------------------------------------------------
     '--- COMコマンド送受信 ---
 
     Public Class UDPState
@@ -319,7 +315,8 @@ Partial Public Class Form1
             If 0 < e.Y And e.Y < 20 Then
                 ' A hidden area 801 to 849 pixels across and 1 to 19 down. The first six clicks
                 ' only raise the count, and the seventh and later clicks show the extra buttons.
-                ' The count is Shared and is never reset, so once shown they stay reachable.
+                ' AlarmTimer_Event clears the count 31 ticks (about 3 s) after the first click, so
+                ' the seven clicks must come within that time. Once shown, the buttons stay.
                 If intCoverFuncOpCt > 5 Then
                     Button_All_Start.Visible = True
                     Button_All_Stop.Visible = True

@@ -118,12 +118,11 @@ Partial Public Class Form1
     '---  Test Control Valiable  ---
     Private Shared intTest_timer As Integer
 
-    'COM Test
+    'Ethernet Test
     Private Shared blnTest0F As Boolean
     ''' <summary>
-    ''' These counters follow one naming pattern that repeats for the USB and Ethernet groups below.
-    ''' As Integer, each tops out at 2,147,483,647. While VB's default integer overflow checking is
-    ''' on, one more increment throws OverflowException.
+    ''' These counters follow one naming pattern that repeats for the USB and RS-232C groups below.
+    ''' Their counts are raised through IncrementCounter, which stops them at 999999999.
     ''' </summary>
     Private Shared intTest0F_step As Integer
     Private Shared intTest0F_num As Integer
@@ -144,7 +143,7 @@ Partial Public Class Form1
     Private Shared intTest11_non_rsp As Integer
     Private Shared intTest11_retry As Integer
 
-    'Ethernet Test
+    'RS-232C Test
     Private Shared blnTest13 As Boolean
     Private Shared intTest13_step As Integer
     Private Shared intTest13_num As Integer
